@@ -1,0 +1,15 @@
+Public Class frmMain
+    Inherits Form
+
+    Friend TB0, TB1, TB2, TB3, TB4, TB5, TB6, TB7, TB8, TB9, TB10, TB11, TB12, TB13, TB14, TB15, TB16, TB17, TB18, TB19, TB20, TB21, TB22, TB23, TB24, TB25, TB26, TB27, TB28, TB29, TB30, TB31, TB32, TB33, TB34, TB35, TB36, TB37, TB38, TB39, TB40, TB41, TB42, TB43, TB44, TB45, TB46, TB47, TB48, TB49, TB50, TB51, TB52, TB53, TB54, TB55, TB56, TB57, TB58, TB59, TB60, TB61, TB62, TB63, TB64, TB65, TB66, TB67, TB68, TB69, TB70, TB71, TB72, TB73, TB74, TB75, TB76, TB77, TB78, TB79, TB80, TB81, TB82, TB83, TB84, TB85, TB86, TB87, TB88, TB89, TB90, TB91, TB92, TB93, TB94, TB95, TB96, TB97, TB98, TB99, TB100, TB101, TB102, TB103, TB104, TB105, TB106, TB107, TB108, TB109, TB110, TB111, TB112, TB113, TB114, TB115, TB116, TB117, TB118, TB119, TB120, TB121, TB122, TB123, TB124, TB125, TB126, TB127, TB128, TB129, TB130, TB131, TB132, TB133, TB134, TB135, TB136, TB137, TB138, TB139, TB140, TB141, TB142, TB143, TB144, TB145, TB146, TB147, TB148, TB149, TB150, TB151, TB152, TB153, TB154, TB155, TB156, TB157, TB158, TB159 As New TextBox
+
+    ' tb reads the default instance, so the boxes are placed here, once that instance is set.
+    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        Text = "Modbus Master LCD"
+        ClientSize = New Size(1212, 116)
+        For n As Integer = 0 To 159
+            tb(n).SetBounds(6 + (n Mod 40) * 30, 6 + (n \ 40) * 26, 28, 20)
+            Controls.Add(tb(n))
+        Next
+    End Sub
+End Class
